@@ -8,8 +8,12 @@ Public Class MessageBoxTests
         Me.site = site
     End Sub
 
+    Private Function Request(query As String) As HttpResponseMessage
+        Return site.Client.GetAsync(New Uri(site.BaseAddress, "UserControls/MessageBox.aspx?" & query)).Result
+    End Function
+
     Private Function Open(query As String) As String
-        Dim response = site.Client.GetAsync(New Uri(site.BaseAddress, "UserControls/MessageBox.aspx?" & query)).Result
+        Dim response = Request(query)
         Assert.Equal(HttpStatusCode.OK, response.StatusCode)
         Return response.Content.ReadAsStringAsync().Result
     End Function
@@ -71,7 +75,6 @@ Public Class MessageBoxTests
             Assert.Contains("<span id=""uxText"">Delete &lt;b&gt;all&lt;/b&gt;?</span>", page)
             AssertOkAlone(page)
         Next
-        Dim response = site.Client.GetAsync(New Uri(site.BaseAddress, "UserControls/MessageBox.aspx?messageType=x&text=a")).Result
-        Assert.Equal(HttpStatusCode.InternalServerError, response.StatusCode)
+        Assert.Equal(HttpStatusCode.InternalServerError, Request("messageType=x&text=a").StatusCode)
     End Sub
 End Class
