@@ -9,7 +9,7 @@ Public Class MessageBoxTests
     End Sub
 
     Private Function Request(query As String) As HttpResponseMessage
-        Return site.Client.GetAsync(New Uri(site.BaseAddress, "UserControls/MessageBox.aspx?" & query)).Result
+        Return site.Client.GetAsync(New Uri(site.PageAddress, "?" & query)).Result
     End Function
 
     Private Function Open(query As String) As String
@@ -22,7 +22,7 @@ Public Class MessageBoxTests
     Private Sub AssertIcon(page As String, icon As String)
         Dim src As String = Regex.Match(page, "id=""Image1"" src=""([^""]*)""").Groups(1).Value
         Assert.Equal("../images/" & icon, src)
-        Dim response = site.Client.GetAsync(New Uri(New Uri(site.BaseAddress, "UserControls/"), src)).Result
+        Dim response = site.Client.GetAsync(New Uri(site.PageAddress, src)).Result
         Assert.Equal(HttpStatusCode.OK, response.StatusCode)
         Assert.Equal("image/png", response.Content.Headers.ContentType.MediaType)
     End Sub

@@ -2,7 +2,7 @@
 Public Class SiteFixture
     Implements IDisposable
 
-    Public ReadOnly BaseAddress As New Uri("http://127.0.0.1:8080/")
+    Public ReadOnly PageAddress As New Uri("http://127.0.0.1:8080/UserControls/MessageBox.aspx")
     Public ReadOnly Client As New HttpClient()
     Private ReadOnly serve As Process
 
@@ -20,7 +20,7 @@ Public Class SiteFixture
         Dim deadline As Date = Date.Now.AddMinutes(3)
         Do
             Try
-                If Client.GetAsync(New Uri(BaseAddress, "UserControls/MessageBox.aspx")).Result.IsSuccessStatusCode Then Exit Do
+                If Client.GetAsync(PageAddress).Result.IsSuccessStatusCode Then Exit Do
             Catch ex As AggregateException
             End Try
             If serve.HasExited OrElse Date.Now > deadline Then Throw New InvalidOperationException("./serve did not serve the page")
